@@ -1,5 +1,5 @@
 Public Class Form
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '---------------------------------------------------
         'フォームロード時に実行されます。
         Activate() 'フォームをアクティブにします。
